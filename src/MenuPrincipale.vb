@@ -27,9 +27,4 @@ Public Class MenuPrincipale
         Me.Visible = False
         objMenuQuestionForm.Show()
     End Sub
-
-    Private Sub MenuPrincipale_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' Le menu peut avoir été rouvert par Resultat avec ShowDialog : le fermer termine le programme
-        Application.Exit()
-    End Sub
 End Class

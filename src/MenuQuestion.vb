@@ -40,6 +40,12 @@ Public Class MenuQuestion
             ValiderButton.Enabled = False
             Me.Visible = False
             Main.objResultatFrom.ShowDialog()
+            ' Resultat rouvre le menu avec ShowDialog ; si ce menu a été fermé au lieu de mener à un
+            ' autre écran, le programme se termine (sous Mono, Application.Exit ne sort pas de ces
+            ' boucles imbriquées)
+            If Not Main.objMenuPrincipaleForm.Visible And Not Me.Visible Then
+                End
+            End If
         Else
             FileOpen(1, Fichier(intEpreuve), OpenMode.Random, OpenAccess.Read, , Len(udtStrQuestion))
             FileGet(1, udtStrQuestion, intQuestion)

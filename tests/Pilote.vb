@@ -1,37 +1,29 @@
-Imports System.Collections.Concurrent
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Fait tourner le programme comme un utilisateur : sous Mono, une fenêtre reste liée au fil qui
-''' l'a créée, donc tout passe par un seul fil ; les étapes sont jouées une à une par un minuteur,
-''' y compris pendant un ShowDialog.
+''' Fait tourner le programme comme un utilisateur, chaque lancement sur un fil neuf : sous Mono, une
+''' fenêtre reste liée au fil qui l'a créée. Les étapes sont jouées une à une par un minuteur, y compris
+''' pendant un ShowDialog.
 ''' </summary>
 Module Pilote
-    Private ReadOnly travaux As New BlockingCollection(Of Action)
-    Private fil As Thread
+    Private Function Fil(ByVal travail As ThreadStart) As Thread
+        Dim t As New Thread(travail)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Return t
+    End Function
 
     Sub Executer(ByVal travail As Action)
-        If fil Is Nothing Then
-            fil = New Thread(Sub()
-                                 For Each t As Action In travaux.GetConsumingEnumerable()
-                                     t()
-                                 Next
-                             End Sub)
-            fil.IsBackground = True
-            fil.SetApartmentState(ApartmentState.STA)
-            fil.Start()
-        End If
         Dim erreur As Exception = Nothing
-        Dim fini As New ManualResetEventSlim
-        travaux.Add(Sub()
-                        Try
-                            travail()
-                        Catch ex As Exception
-                            erreur = ex
-                        End Try
-                        fini.Set()
-                    End Sub)
-        If Not fini.Wait(TimeSpan.FromSeconds(120)) Then Throw New TimeoutException("le programme ne répond plus")
+        Dim t As Thread = Fil(Sub()
+                                  Try
+                                      travail()
+                                  Catch ex As Exception
+                                      erreur = ex
+                                  End Try
+                              End Sub)
+        If Not t.Join(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("le programme ne répond plus")
         If erreur IsNot Nothing Then Throw New Exception(erreur.Message, erreur)
     End Sub
 
@@ -65,7 +57,7 @@ Module Pilote
     ''' <summary>Le MessageBox ouvert : son texte (le champ où Mono le garde), puis la réponse donnée.</summary>
     Function Repondre(ByVal reponse As DialogResult) As String
         For Each f As Form In Application.OpenForms
-            If f.Modal AndAlso TypeOf f IsNot Resultat AndAlso TypeOf f IsNot MenuPrincipale AndAlso TypeOf f IsNot ModifAnnale Then
+            If f.GetType().Name = "MessageBoxForm" Then
                 Dim texte As String = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
                 f.DialogResult = reponse
                 Return texte
@@ -75,44 +67,47 @@ Module Pilote
     End Function
 
     ''' <summary>
-    ''' Lance Sub Main sur des formulaires neufs et joue les étapes ; le programme doit se terminer
-    ''' de lui-même après la dernière.
+    ''' Lance Sub Main sur des formulaires neufs et joue les étapes, la dernière sans ShowDialog ;
+    ''' rend True si le programme s'est terminé ensuite.
     ''' </summary>
-    Sub Demarrer(ByVal ParamArray etapes() As Action)
-        Executer(Sub()
-                     ' Vide la file du fil, où la fin du lancement précédent peut avoir laissé un message de sortie
-                     Application.DoEvents()
-                     Main.objMenuPrincipaleForm = New MenuPrincipale
-                     Main.objMenuQuestionForm = New MenuQuestion
-                     Main.objResultatFrom = New Resultat
-                     Dim erreur As Exception = Nothing
-                     Dim n As Integer = 0
-                     Dim relais As New Control
-                     relais.CreateControl()
-                     Dim poignee As IntPtr = relais.Handle
-                     Dim minuteur As New Windows.Forms.Timer With {.Interval = 150}
-                     AddHandler minuteur.Tick, Sub()
-                                                   n = n + 1
-                                                   If n <= etapes.Length And erreur Is Nothing Then
-                                                       Dim etape As Action = etapes(n - 1)
-                                                       relais.BeginInvoke(Sub()
-                                                                              Try
-                                                                                  etape()
-                                                                              Catch ex As Exception
-                                                                                  erreur = ex
-                                                                                  Application.Exit()
-                                                                              End Try
-                                                                          End Sub)
-                                                   ElseIf n > etapes.Length + 20 Then
-                                                       If erreur Is Nothing Then erreur = New Exception("le programme ne s'est pas terminé")
-                                                       Application.Exit()
-                                                   End If
-                                               End Sub
-                     minuteur.Start()
-                     Main.Main()
-                     minuteur.Stop()
-                     relais.Dispose()
-                     If erreur IsNot Nothing Then Throw erreur
-                 End Sub)
-    End Sub
+    Function Demarrer(ByVal ParamArray etapes() As Action) As Boolean
+        Dim erreur As Exception = Nothing
+        Dim faites As New ManualResetEventSlim
+        Dim termine As New ManualResetEventSlim
+        Fil(Sub()
+                Main.objMenuPrincipaleForm = New MenuPrincipale
+                Main.objMenuQuestionForm = New MenuQuestion
+                Main.objResultatFrom = New Resultat
+                Dim n As Integer = 0
+                Dim relais As New Control
+                Dim poignee As IntPtr = relais.Handle
+                Dim minuteur As New Windows.Forms.Timer With {.Interval = 150}
+                AddHandler minuteur.Tick, Sub()
+                                              If n < etapes.Length And Not faites.IsSet Then
+                                                  Dim etape As Action = etapes(n)
+                                                  n = n + 1
+                                                  Dim derniere As Boolean = n = etapes.Length
+                                                  relais.BeginInvoke(Sub()
+                                                                         Try
+                                                                             etape()
+                                                                             If derniere Then faites.Set()
+                                                                         Catch ex As Exception
+                                                                             erreur = ex
+                                                                             faites.Set()
+                                                                         End Try
+                                                                     End Sub)
+                                              End If
+                                          End Sub
+                AddHandler Application.ThreadException, Sub(sender, e)
+                                                            If erreur Is Nothing Then erreur = e.Exception
+                                                            faites.Set()
+                                                        End Sub
+                minuteur.Start()
+                Main.Main()
+                termine.Set()
+            End Sub)
+        If Not faites.Wait(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("le programme ne répond plus")
+        If erreur IsNot Nothing Then Throw New Exception(erreur.Message, erreur)
+        Return termine.Wait(TimeSpan.FromSeconds(3))
+    End Function
 End Module
