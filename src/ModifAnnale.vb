@@ -122,25 +122,24 @@ Public Class ModifAnnale
             'Methode facile
             '--------------
             champ = ""
-            ' The record number is read from the question text up to its ")", so the text must
-            ' start with the number then ")", for example "7) …" gives record 7 and
-            ' tabQuestion(6).
-            If QuestionTextBox.Text <> tabQuestion(CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)) - 1).Question Then
+            ' The record number is the selected question's: Mid(…, 12) of "Qestion n° 7" gives
+            ' record 7 and tabQuestion(6); the list has not changed yet when it is opened.
+            If QuestionTextBox.Text <> tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).Question Then
                 champ = champ + "Question, "
             End If
-            If ReponseATextBox.Text <> tabQuestion(CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)) - 1).ReponseA Then
+            If ReponseATextBox.Text <> tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).ReponseA Then
                 champ = champ + "Reponse A, "
             End If
-            If ReponseBTextBox.Text <> tabQuestion(CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)) - 1).ReponseB Then
+            If ReponseBTextBox.Text <> tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).ReponseB Then
                 champ = champ + "Reponse B, "
             End If
-            If ReponseCTextBox.Text <> tabQuestion(CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)) - 1).ReponseC Then
+            If ReponseCTextBox.Text <> tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).ReponseC Then
                 champ = champ + "Reponse C, "
             End If
-            If ReponseDTextBox.Text <> tabQuestion(CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)) - 1).ReponseD Then
+            If ReponseDTextBox.Text <> tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).ReponseD Then
                 champ = champ + "Reponse D, "
             End If
-            If ReponseTextBox.Text <> tabQuestion(CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)) - 1).Reponse Then
+            If ReponseTextBox.Text <> tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).Reponse Then
                 champ = champ + "Reponse, "
             End If
             If champ <> "" Then
@@ -162,14 +161,14 @@ Public Class ModifAnnale
                     udtStrQuestion.ReponseC = ReponseCTextBox.Text.PadRight(150)
                     udtStrQuestion.ReponseD = ReponseDTextBox.Text.PadRight(150)
                     udtStrQuestion.Reponse = ReponseTextBox.Text.PadRight(4)
-                    tabQuestion(CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)) - 1).Question = udtStrQuestion.Question
-                    tabQuestion(CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)) - 1).ReponseA = udtStrQuestion.ReponseA
-                    tabQuestion(CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)) - 1).ReponseB = udtStrQuestion.ReponseB
-                    tabQuestion(CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)) - 1).ReponseC = udtStrQuestion.ReponseC
-                    tabQuestion(CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)) - 1).ReponseD = udtStrQuestion.ReponseD
-                    tabQuestion(CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)) - 1).Reponse = udtStrQuestion.Reponse
+                    tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).Question = udtStrQuestion.Question
+                    tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).ReponseA = udtStrQuestion.ReponseA
+                    tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).ReponseB = udtStrQuestion.ReponseB
+                    tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).ReponseC = udtStrQuestion.ReponseC
+                    tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).ReponseD = udtStrQuestion.ReponseD
+                    tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).Reponse = udtStrQuestion.Reponse
                     ' Writes only the one record; the other 19 in the file stay as they are.
-                    FilePut(1, udtStrQuestion, CInt(Mid(QuestionTextBox.Text, 1, InStr(QuestionTextBox.Text, ")") - 1)))
+                    FilePut(1, udtStrQuestion, CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)))
                     ReDim tab(0)
                     tab(0) = 1
                     ' Closes file number 1 through the array form of FileClose.

@@ -153,8 +153,11 @@ Public Class Utilisateur
         'passe de la fonction qui permet de changer la couleur d'une textBox
         Dim zoneTexte As TextBox
         zoneTexte = sender
-        ' The colour from before focus is kept so that LostFocus can put it back after the red.
-        couleur = zoneTexte.BackColor
+        ' The colour from before focus is kept so that LostFocus can put it back after the red;
+        ' under the mouse the box is turquoise, and CurseurSurTextBox has kept its colour.
+        If zoneTexte.BackColor <> Color.PaleTurquoise Then
+            couleur = zoneTexte.BackColor
+        End If
         zoneTexte.BackColor = Color.Red
     End Sub 'TextBoxSelectionner
 
@@ -162,9 +165,9 @@ Public Class Utilisateur
         'passe de la fonction qui permet de changer la couleur d'une textBox
         Dim zoneTexte As TextBox
         zoneTexte = sender
-        couleur = zoneTexte.BackColor
-        ' Red marks the box that has focus; hovering leaves it red.
+        ' Red marks the box that has focus; hovering leaves it red, and the colour kept for it.
         If zoneTexte.BackColor <> Color.Red Then
+            couleur = zoneTexte.BackColor
             zoneTexte.BackColor = Color.PaleTurquoise
         End If
     End Sub 'CurseurSurTextBox

@@ -86,6 +86,24 @@ Public Class Travaux
                  End Sub)
     End Sub
     <Fact>
+    Public Sub UneCaseReprendSaCouleurQuandElleNAPlusLeFocus()
+        Executer(Sub()
+                     Dim f As New Utilisateur
+                     Dim origine As Drawing.Color = f.PrenomTextBox.BackColor
+                     Dim jouer = Sub(boite As TextBox, evenements As String())
+                                     For Each evenement As String In evenements
+                                         GetType(Control).GetMethod("On" & evenement, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(boite, {EventArgs.Empty})
+                                     Next
+                                 End Sub
+                     ' La souris passe sur la case avant le clic, ou sur la case qui a déjà le focus
+                     jouer(f.PrenomTextBox, {"MouseEnter", "GotFocus", "MouseLeave", "LostFocus"})
+                     jouer(f.AgeTextBox, {"GotFocus", "MouseEnter", "MouseLeave", "LostFocus"})
+                     Assert.Equal({origine, origine}, {f.PrenomTextBox.BackColor, f.AgeTextBox.BackColor})
+                     f.Dispose()
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ModifierUneAnnaleEcritLaSeuleQuestionAccepteeEtRevientAuMenu()
         Dim dossier As String = NouveauDossier("0" & vbCrLf)
         Dim chemin As String = Path.Combine(dossier, "2008", "2008_3.dat")
@@ -116,6 +134,14 @@ Public Class Travaux
                  Sub()
                      m.EpreuveComboBox.DroppedDown = False
                      apresNon = File.ReadAllText(chemin, latin1)
+                     ' Épreuve 4, sans fichier : la question 2 reste choisie, tapée sans numéro
+                     m.EpreuveComboBox.SelectedIndex = 3
+                     m.QuestionTextBox.Text = "Quel instrument ?"
+                     m.AnneeComboBox.DroppedDown = True
+                 End Sub,
+                 Sub() Repondre(DialogResult.Yes),
+                 Sub()
+                     m.AnneeComboBox.DroppedDown = False
                      m.RetourButton.PerformClick()
                  End Sub,
                  Sub()
@@ -129,6 +155,7 @@ Public Class Travaux
         Assert.Equal(("la portance".PadRight(150) & "reponse B2").PadRight(300), apresOui.Substring(854 + 250, 300))
         Assert.Equal("A   ", apresOui.Substring(2 * 854 - 4, 4))
         Assert.Equal(apresOui, apresNon)
+        Assert.Equal("Quel instrument ?".PadRight(250), File.ReadAllText(Path.Combine(dossier, "2008", "2008_4.dat"), latin1).Substring(854, 250))
         Assert.True(menuVisible)
     End Sub
 
