@@ -2,7 +2,7 @@ Module Main
     ' Les formulaires partagés par tout le programme
     Public objMenuPrincipaleForm As New MenuPrincipale
     Public objMenuQuestionForm As New MenuQuestion
-    Public objResultatFrom As New Resultat
+    Public objResultatForm As New Resultat
 
     ' Nom et prénom des utilisateurs enregistrés, rempli par Utilisateur.SaveButton_Click
     Public strUtilisateur() As String
@@ -23,7 +23,7 @@ Module Main
     Sub Main()
         AddHandler objMenuPrincipaleForm.EnabledChanged, AddressOf ResterActif
         AddHandler objMenuQuestionForm.EnabledChanged, AddressOf ResterActif
-        AddHandler objResultatFrom.EnabledChanged, AddressOf ResterActif
+        AddHandler objResultatForm.EnabledChanged, AddressOf ResterActif
         AddHandler Utilisateur.EnabledChanged, AddressOf ResterActif
         Application.Run(objMenuPrincipaleForm)
     End Sub

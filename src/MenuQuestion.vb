@@ -39,7 +39,7 @@ Public Class MenuQuestion
             AnneeComboBox.SelectedIndex = -1
             ValiderButton.Enabled = False
             Me.Visible = False
-            Main.objResultatFrom.ShowDialog()
+            Main.objResultatForm.ShowDialog()
             ' Resultat rouvre le menu avec ShowDialog ; si ce menu a été fermé au lieu de mener à un
             ' autre écran, le programme se termine (sous Mono, Application.Exit ne sort pas de ces
             ' boucles imbriquées)

@@ -17,7 +17,7 @@ Public Class Resultat
     Private Sub retourButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles retourButton.Click
         ' Makes the exam year selectable again.
         Main.objMenuQuestionForm.AnneeComboBox.Enabled = True
-        Main.objResultatFrom.Visible = False
+        Main.objResultatForm.Visible = False
         ' ShowDialog blocks until the main menu closes, so this click handler returns only after
         ' that.
         Main.objMenuPrincipaleForm.ShowDialog()

@@ -77,7 +77,7 @@ Module Pilote
         Fil(Sub()
                 Main.objMenuPrincipaleForm = New MenuPrincipale
                 Main.objMenuQuestionForm = New MenuQuestion
-                Main.objResultatFrom = New Resultat
+                Main.objResultatForm = New Resultat
                 Dim n As Integer = 0
                 Dim relais As New Control
                 Dim poignee As IntPtr = relais.Handle

@@ -168,7 +168,7 @@ Public Class Travaux
     End Sub
 
     Private Shared Function Resultats() As String
-        Dim r As Resultat = Main.objResultatFrom
+        Dim r As Resultat = Main.objResultatForm
         Return String.Join(",", {r.epreuve1Label, r.epreuve2Label, r.epreuve3Label, r.epreuve4Label, r.epreuve5Label, r.epreuve6Label, r.epreuve7Label, r.epreuve8Label}.Select(Function(l) Split(l.Text, " ")(0)))
     End Function
 
@@ -193,7 +193,7 @@ Public Class Travaux
                  Sub() Cocher(reponses(39)),
                  Sub()
                      resultat = Resultats()
-                     Main.objResultatFrom.retourButton.PerformClick()
+                     Main.objResultatForm.retourButton.PerformClick()
                  End Sub,
                  Sub() menuActif = Menu.Visible And Menu.Enabled)
         Assert.Equal("1) question 1", premiere)
@@ -217,7 +217,7 @@ Public Class Travaux
                                 End Sub
         Dim resultat As Action = Sub()
                                      vus.Add(Resultats() & "|" & Main.objMenuQuestionForm.AnneeComboBox.Enabled)
-                                     Main.objResultatFrom.retourButton.PerformClick()
+                                     Main.objResultatForm.retourButton.PerformClick()
                                  End Sub
         Demarrer(epreuve, Sub() Cocher("C"c), resultat,
                  epreuve, Sub() Cocher("D"c), resultat,
