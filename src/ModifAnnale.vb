@@ -234,7 +234,7 @@ Public Class ModifAnnale
         End If
     End Sub
 
-    Private Sub ChnagementDeQuestion(ByVal sender As Object, ByVal e As System.EventArgs) Handles QuestionComboBox.SelectedIndexChanged
+    Private Sub ChangementDeQuestion(ByVal sender As Object, ByVal e As System.EventArgs) Handles QuestionComboBox.SelectedIndexChanged
         ' Depends on the number starting at character 12 of the item text as added in the Load
         ' handler; changing that label shifts the offset.
         QuestionTextBox.Text = tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).Question
