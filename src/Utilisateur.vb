@@ -189,13 +189,6 @@ Public Class Utilisateur
 
     Private Sub saveButton_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.MouseLeave
         'passe de la fonction qui permet de changer la couleur d'une textBox
-        Dim ctrl As Control
-        Dim titreTextBox As TextBox
-        For Each ctrl In Me.Controls
-            If TypeOf (ctrl) Is TextBox Then
-                titreTextBox = ctrl
-            End If
-        Next ctrl
         Me.SaveButton.BackColor = couleur
     End Sub 'saveButton_MouseLeave
 
