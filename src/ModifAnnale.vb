@@ -115,7 +115,6 @@ Public Class ModifAnnale
 
         Dim reponse As DialogResult
         Dim champ As String
-        Dim tab() As Integer
 
 
         If QuestionComboBox.SelectedIndex >= 0 And AnneeComboBox.SelectedIndex >= 0 And EpreuveComboBox.SelectedIndex >= 0 Then
@@ -169,10 +168,7 @@ Public Class ModifAnnale
                     tabQuestion(CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)) - 1).Reponse = udtStrQuestion.Reponse
                     ' Writes only the one record; the other 19 in the file stay as they are.
                     FilePut(1, udtStrQuestion, CInt(Mid(CStr(QuestionComboBox.SelectedItem), 12)))
-                    ReDim tab(0)
-                    tab(0) = 1
-                    ' Closes file number 1 through the array form of FileClose.
-                    FileClose(tab)
+                    FileClose(1)
                 End If
             End If
 
