@@ -178,13 +178,12 @@ Public Class ModifAnnale
     End Sub
 
     Private Sub chargerQuestion(ByVal sender As Object, ByVal e As System.EventArgs) Handles EpreuveComboBox.SelectedIndexChanged, AnneeComboBox.SelectedIndexChanged
-        Dim tab() As String
         Dim test As System.ValueType
 
         If AnneeComboBox.SelectedIndex >= 0 And EpreuveComboBox.SelectedIndex >= 0 Then
-            ' Builds the same path as the FileOpen below; keep the two in step.
-            tab = {Mid(CStr(AnneeComboBox.SelectedItem), 7), "/", Mid(CStr(AnneeComboBox.SelectedItem), 7), "_", Mid((CStr(EpreuveComboBox.SelectedItem)), 12, 1), ".dat"}
-            If System.IO.File.Exists(String.Concat(tab)) = True Then
+            ' Same path as the FileOpen below; keep the two in step.
+            If System.IO.File.Exists(Mid(CStr(AnneeComboBox.SelectedItem), 7) + _
+                    "/" + Mid(CStr(AnneeComboBox.SelectedItem), 7) + "_" + Mid((CStr(EpreuveComboBox.SelectedItem)), 12, 1) + ".dat") = True Then
                 FileOpen(1, Mid(CStr(AnneeComboBox.SelectedItem), 7) + _
                     "/" + Mid(CStr(AnneeComboBox.SelectedItem), 7) + "_" + Mid((CStr(EpreuveComboBox.SelectedItem)), 12, 1) + ".dat", _
                     OpenMode.Random, OpenAccess.Read, , Len(udtStrQuestion))
