@@ -178,7 +178,7 @@ Public Class ModifAnnale
     End Sub
 
     Private Sub chargerQuestion(ByVal sender As Object, ByVal e As System.EventArgs) Handles EpreuveComboBox.SelectedIndexChanged, AnneeComboBox.SelectedIndexChanged
-        Dim test As System.ValueType
+        Dim enregistrement As System.ValueType
 
         If AnneeComboBox.SelectedIndex >= 0 And EpreuveComboBox.SelectedIndex >= 0 Then
             ' Same path as the FileOpen below; keep the two in step.
@@ -188,11 +188,11 @@ Public Class ModifAnnale
                     "/" + Mid(CStr(AnneeComboBox.SelectedItem), 7) + "_" + Mid((CStr(EpreuveComboBox.SelectedItem)), 12, 1) + ".dat", _
                     OpenMode.Random, OpenAccess.Read, , Len(udtStrQuestion))
                 For i As Integer = 1 To 20
-                    test = udtStrQuestion
-                    ' FileGet takes a ValueType by reference, so the structure is boxed into test
-                    ' and unboxed after the read.
-                    FileGet(1, test, i)
-                    udtStrQuestion = CType(test, GererQuestion)
+                    enregistrement = udtStrQuestion
+                    ' FileGet takes a ValueType by reference, so the structure is boxed into
+                    ' enregistrement and unboxed after the read.
+                    FileGet(1, enregistrement, i)
+                    udtStrQuestion = CType(enregistrement, GererQuestion)
                     tabQuestion(i - 1).Question = udtStrQuestion.Question
                     tabQuestion(i - 1).ReponseA = udtStrQuestion.ReponseA
                     tabQuestion(i - 1).ReponseB = udtStrQuestion.ReponseB
