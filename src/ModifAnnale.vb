@@ -179,14 +179,13 @@ Public Class ModifAnnale
 
     Private Sub chargerQuestion(ByVal sender As Object, ByVal e As System.EventArgs) Handles EpreuveComboBox.SelectedIndexChanged, AnneeComboBox.SelectedIndexChanged
         Dim enregistrement As System.ValueType
+        Dim chemin As String
 
         If AnneeComboBox.SelectedIndex >= 0 And EpreuveComboBox.SelectedIndex >= 0 Then
-            ' Same path as the FileOpen below; keep the two in step.
-            If System.IO.File.Exists(Mid(CStr(AnneeComboBox.SelectedItem), 7) + _
-                    "/" + Mid(CStr(AnneeComboBox.SelectedItem), 7) + "_" + Mid((CStr(EpreuveComboBox.SelectedItem)), 12, 1) + ".dat") = True Then
-                FileOpen(1, Mid(CStr(AnneeComboBox.SelectedItem), 7) + _
-                    "/" + Mid(CStr(AnneeComboBox.SelectedItem), 7) + "_" + Mid((CStr(EpreuveComboBox.SelectedItem)), 12, 1) + ".dat", _
-                    OpenMode.Random, OpenAccess.Read, , Len(udtStrQuestion))
+            chemin = Mid(CStr(AnneeComboBox.SelectedItem), 7) + _
+                    "/" + Mid(CStr(AnneeComboBox.SelectedItem), 7) + "_" + Mid((CStr(EpreuveComboBox.SelectedItem)), 12, 1) + ".dat"
+            If System.IO.File.Exists(chemin) = True Then
+                FileOpen(1, chemin, OpenMode.Random, OpenAccess.Read, , Len(udtStrQuestion))
                 For i As Integer = 1 To 20
                     enregistrement = udtStrQuestion
                     ' FileGet takes a ValueType by reference, so the structure is boxed into
