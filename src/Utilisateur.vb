@@ -129,13 +129,7 @@ Public Class Utilisateur
         ' The file is closed in both branches, after a save and after a failed check.
         FileClose(2)
         ' The list on the main menu is rebuilt from the file even when nothing was saved.
-        listeUtilisateur = File.OpenText("nbUtilisateur.txt")
-        nbEnregistrement = CInt(listeUtilisateur.ReadLine)
-        objMenuPrincipaleForm.UtilisateurComboBox.Items.Clear()
-        For i = 0 To nbEnregistrement - 1
-            objMenuPrincipaleForm.UtilisateurComboBox.Items.Add(listeUtilisateur.ReadLine)
-        Next
-        listeUtilisateur.Close()
+        objMenuPrincipaleForm.ChargerUtilisateurs()
     End Sub
 
 #End Region
